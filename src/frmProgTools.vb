@@ -103,10 +103,7 @@ Partial Public Class frmProgTools
     ''' OverflowException.
     ''' </summary>
     Private OptIx As Int16
-    ''' <summary>
-    ''' This is Nothing until an instance is assigned, and its members cannot be called before then.
-    ''' </summary>
-    Private SerCom As SerialComm
+    Private SerCom As New SerialComm
 
     ''' <summary>
     ''' These flags also start as False.
