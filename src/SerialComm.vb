@@ -29,8 +29,8 @@ Public Class SerialComm
                 .RtsEnable = False
                 .WriteBufferSize = 1024
                 .ReadBufferSize = 1024
-                .ReceivedBytesThreshold = 1
-                .DiscardNull = False
+                ' ReceivedBytesThreshold (1) and DiscardNull (False) keep their defaults: Mono's
+                ' SerialPort throws NotImplementedException when either is set.
                 ' Every ReadByte and Write waits at most 3 s. A silent device raises a
                 ' TimeoutException, which the senders below catch and report.
                 .ReadTimeout = 3000
