@@ -173,8 +173,6 @@ Public Class SerialComm
 
         ReDim txData(txX)
 
-        ' Stale input is dropped so the next byte read is the reply to this frame.
-        SerialPort1.DiscardInBuffer()
         ' A write sends the address with bit 7 set, while SXreadCMD sends it unchanged. addr must
         ' be 0..127 so the sum still fits a Byte.
         txAddr = addr + 128
@@ -189,6 +187,9 @@ Public Class SerialComm
         End If
 
         Try
+            ' Stale input is dropped so the next byte read is the reply to this frame. On a failed
+            ' line this throws too, and is reported like a failed write.
+            SerialPort1.DiscardInBuffer()
             '*********************************
             ' send Bytes to serial interface
             '*********************************
@@ -223,7 +224,6 @@ Public Class SerialComm
         Else : txX = 1
         End If
         ReDim txData(txX)
-        SerialPort1.DiscardInBuffer()
         TF = True
         If (zC = 1) Or (zC = 2) Then
             txData(0) = bus
@@ -234,6 +234,7 @@ Public Class SerialComm
             txData(1) = data
         End If
         Try
+            SerialPort1.DiscardInBuffer()
             '*********************************
             ' send Bytes to serial interface
             '*********************************

@@ -128,7 +128,11 @@ Partial Public Class frmProgTools
         Thread.CurrentThread.CurrentCulture = New CultureInfo(CultInfo, False)
         Thread.CurrentThread.CurrentUICulture = New CultureInfo(CultInfo, False)
 
+        ' The designer's Option10.Checked raises Option10_CheckedChanged, which saves bus 0; the
+        ' saved bus is put back for Load.
+        Dim savedBus As Integer = bOpt
         InitializeComponent()
+        bOpt = savedBus
 
     End Sub
 
@@ -239,8 +243,9 @@ Partial Public Class frmProgTools
 
         sxBus = CByte(bOpt)
 
-        ' Bus 1 is kept only when Option11 is visible, so types 3 and 4 always use bus 0.
-        If Option11.Visible And sxBus <> 0 Then
+        ' Bus 1 is kept only where the central type offers it, so types 3 and 4 always use bus 0.
+        ' Option10 is enabled exactly when Option11 is shown; Visible reads False before the form is.
+        If Option10.Enabled And sxBus <> 0 Then
             sxBus = 1
             Option11.Checked = True
         Else

@@ -3,6 +3,8 @@ Imports System.Runtime.ExceptionServices
 Imports System.Threading
 Imports ProgTools
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ' Test helper: every step runs on one thread, as the program runs on one UI thread.
 Public Module Ui
     Private ReadOnly work As New BlockingCollection(Of Action)
@@ -76,12 +78,12 @@ Public Module Later
         Return t
     End Function
 
-    ' Answers the message box with this caption by clicking the named button; the caption is noted.
-    Public Function Answer(ByVal caption As String, ByVal button As String, ByVal seen As List(Of String)) As System.Windows.Forms.Timer
+    ' Answers the message box with this caption by clicking the named button, after noting it.
+    Public Function Answer(ByVal caption As String, ByVal button As String, ByVal noted As Action(Of String)) As System.Windows.Forms.Timer
         Return Once(Function() Dialog(caption) IsNot Nothing,
                     Sub()
                         Dim f As Form = Dialog(caption)
-                        seen.Add(f.Text)
+                        noted(f.Text)
                         For Each c As Control In f.Controls
                             If TypeOf c Is Button AndAlso c.Text = button Then CType(c, Button).PerformClick()
                         Next
@@ -116,13 +118,15 @@ Public Module Prog
     Public Sub Connect(ByVal type As Integer, Optional ByVal options As String = "")
         Disconnect()
         Device.Start(type, options)
-        With Ui.Form
-            .cboPort.Text = Device.Port
-            .cboZentrale.SelectedIndex = type - 1
-            Using Later.Once(Function() .ToolStripButtonStop.Enabled AndAlso .ToolStripButtonStop.ToolTipText = ProgTools.My.Resources.String17,
-                             Sub() .ToolStripButtonStop.PerformClick())
-                .ToolStripButtonNew.PerformClick()
-            End Using
-        End With
+        ConnectTo(Ui.Form, type)
+    End Sub
+
+    Public Sub ConnectTo(ByVal f As frmProgTools, ByVal type As Integer)
+        f.cboPort.Text = Device.Port
+        f.cboZentrale.SelectedIndex = type - 1
+        Using Later.Once(Function() f.ToolStripButtonStop.Enabled AndAlso f.ToolStripButtonStop.ToolTipText = ProgTools.My.Resources.String17,
+                         Sub() f.ToolStripButtonStop.PerformClick())
+            f.ToolStripButtonNew.PerformClick()
+        End Using
     End Sub
 End Module
