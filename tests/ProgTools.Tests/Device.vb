@@ -20,6 +20,9 @@ Public Module Device
     ' Starts a fresh device of the given central type; the old one, if any, is stopped first.
     Public Sub Start(ByVal type As Integer, Optional ByVal options As String = "")
         [Stop]()
+        Static once As Boolean
+        If Not once Then AddHandler AppDomain.CurrentDomain.ProcessExit, Sub(s, e) [Stop]()
+        once = True
         Dim psi As New ProcessStartInfo("bash", Path.Combine(Root, "stubs", "sxdevice.sh") & " " & type & " " & options)
         psi.UseShellExecute = False
         psi.RedirectStandardError = True

@@ -33,7 +33,7 @@ Public Module Ui
                      End Try
                      done.Set()
                  End Sub)
-        done.Wait()
+        If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("the UI thread is still busy, a dialog may be open")
         If err IsNot Nothing Then err.Throw()
     End Sub
 

@@ -45,7 +45,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Fehler beim Auslesen des EEprom-Speichers. aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Japanisch ist auf diesem System nicht verfügbar. aus ähnelt.
         '''</summary>
         Friend ReadOnly Property ErrorString1() As String
             Get
@@ -54,7 +54,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Seriell aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Serielle Kommunikation aus ähnelt.
         '''</summary>
         Friend ReadOnly Property ErrorString10() As String
             Get
@@ -63,7 +63,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Fehler bei der Kommunikation mit dem EL/STI. Codierung....Programm wird abgebrochen.# aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Das Programm wird beendet. aus ähnelt.
         '''</summary>
         Friend ReadOnly Property ErrorString11() As String
             Get
@@ -72,7 +72,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Es befindet sich ein fataler Fehler im Programm # aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Fehler bei der Kommunikation mit dem Interface. aus ähnelt.
         '''</summary>
         Friend ReadOnly Property ErrorString12() As String
             Get
@@ -81,7 +81,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Es kann nur auf vorhandene, nicht aktivierte Vernetzung geschrieben werden. aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Die neue Sprache gilt nach einem Neustart. Programm jetzt neu starten? aus ähnelt.
         '''</summary>
         Friend ReadOnly Property ErrorString2() As String
             Get
@@ -90,7 +90,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Achtung aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Keine serielle Schnittstelle gefunden. Das Programm wird beendet. aus ähnelt.
         '''</summary>
         Friend ReadOnly Property ErrorString3() As String
             Get
@@ -99,7 +99,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Fehler beim Beschreiben des EEprom-Speichers. aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Serielle Schnittstelle aus ähnelt.
         '''</summary>
         Friend ReadOnly Property ErrorString4() As String
             Get
@@ -108,7 +108,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Der Schreibvorgang lief nicht korrekt ab. aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Schnittstelle kann nicht geöffnet werden aus ähnelt.
         '''</summary>
         Friend ReadOnly Property ErrorString5() As String
             Get
@@ -117,7 +117,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Es ist kein lesender Vorgang möglich, da keine SRQ-Vernetzung aktiviert ist. aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Der Decoder ist noch programmierbereit. Programm trotzdem beenden? aus ähnelt.
         '''</summary>
         Friend ReadOnly Property ErrorString6() As String
             Get
@@ -126,7 +126,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Zweitcodierer wird nicht gefunden,... determinierte Werte werden verwendet aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Programm beenden aus ähnelt.
         '''</summary>
         Friend ReadOnly Property ErrorString7() As String
             Get
@@ -135,7 +135,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Bitte verbinden Sie die Datenleitung D0 mit dem Collector # aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Bitte Schnittstelle und Verbindung prüfen. aus ähnelt.
         '''</summary>
         Friend ReadOnly Property ErrorString8() As String
             Get
@@ -144,7 +144,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Fehler bei der Initialisierung der seriellen Schnittstelle... aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Fehler beim Öffnen der seriellen Schnittstelle aus ähnelt.
         '''</summary>
         Friend ReadOnly Property ErrorString9() As String
             Get
@@ -173,7 +173,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Installation ELCo3 testen oder Treiber neu installieren. aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Verbindung wird hergestellt... aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String1() As String
             Get
@@ -182,7 +182,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die ELCo3 PC-Programm aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Parameter werden gelesen aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String10() As String
             Get
@@ -191,7 +191,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Daten aus Datei laden aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Parameter gelesen aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String11() As String
             Get
@@ -200,7 +200,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die EL/STI.Codierung.DFF aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Kein Parameter ausgewählt aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String12() As String
             Get
@@ -209,7 +209,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Lesedatei-Risiccode aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Parameter werden programmiert aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String13() As String
             Get
@@ -218,7 +218,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Disc nicht gefunden..Bitte Disc einsetzen aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Parameter werden geprüft aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String14() As String
             Get
@@ -227,7 +227,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Zweitcodierungsereignis zu vergleichen aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Parameter programmiert und geprüft aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String15() As String
             Get
@@ -236,7 +236,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Zweitcodierung ist möglich. aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Fehler:  aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String16() As String
             Get
@@ -245,7 +245,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Zweitcodierung ist nicht möglich. aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Gleisspannung ausschalten aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String17() As String
             Get
@@ -254,7 +254,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die verändert Werte abspeichern? aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Gleisspannung einschalten aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String18() As String
             Get
@@ -263,7 +263,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Abbruch: Fehler aufgetreten aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Programmieren über diesen Bus nicht möglich aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String19() As String
             Get
@@ -272,7 +272,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Laufindex=nach Cursor ? aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Zwischenlage 1 aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String2() As String
             Get
@@ -281,7 +281,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die neue Version ELCo3 laden aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Decoder nicht im Programmiermodus aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String20() As String
             Get
@@ -290,7 +290,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Übertragung der Einstellwerte nicht möglich aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Kein Interface gefunden aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String21() As String
             Get
@@ -299,7 +299,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Setup hat keine Erfolg gebracht aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Serielle Schnittstelle prüfen... aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String22() As String
             Get
@@ -308,7 +308,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Endprüfung aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Verbindung nicht möglich aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String23() As String
             Get
@@ -317,7 +317,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Größe aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Zwischenlage 2 aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String3() As String
             Get
@@ -326,7 +326,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Ist jetzt Seriell aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Endlage 1 aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String4() As String
             Get
@@ -335,7 +335,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Ist jetzt parallel aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Endlage 2 aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String5() As String
             Get
@@ -344,7 +344,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die mm aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Zum Programmieren Gleisspannung ausschalten aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String6() As String
             Get
@@ -353,7 +353,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Programm korrekt beendet aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Warte auf den Decoder... aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String7() As String
             Get
@@ -372,7 +372,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Verbindung hergestellt aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Decoder bereit aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String8() As String
             Get
@@ -381,7 +381,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Sucht eine lokalisierte Zeichenfolge, die Programm ist beendet... aus ähnelt.
+        '''  Sucht eine lokalisierte Zeichenfolge, die Bitte warten:  aus ähnelt.
         '''</summary>
         Friend ReadOnly Property String9() As String
             Get
