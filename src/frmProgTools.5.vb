@@ -118,9 +118,10 @@ Partial Public Class frmProgTools
                     End If
                 Next
                 RdWrtwork(False)            'Write/Read Process is ready
+                ' ErrDisplay hides the progress bar, so an error it shows is not overwritten here.
+                If ProgBar.Visible Then ToolStripStatusLabel2.Text = My.Resources.String11
                 ProgBar.Visible = False
                 ToolStripStatusLabel2.Width = 300
-                ToolStripStatusLabel2.Text = My.Resources.String11
 
             Case 1      '  AZM
 
@@ -180,9 +181,10 @@ Partial Public Class frmProgTools
                     End If
                 Next
                 RdWrtwork(False)            'Write/Read Process is ready
+                ' ErrDisplay hides the progress bar, so an error it shows is not overwritten here.
+                If ProgBar.Visible Then ToolStripStatusLabel2.Text = My.Resources.String11
                 ProgBar.Visible = False
                 ToolStripStatusLabel2.Width = 300
-                ToolStripStatusLabel2.Text = My.Resources.String11
 
                 azmDataSet()        'Ausgewählte Werte nach oben KON
         End Select
@@ -378,9 +380,10 @@ Partial Public Class frmProgTools
                 ' Exit For in either loop jumps here, so the buttons are enabled again after an
                 ' error as well.
                 RdWrtwork(False)            ' Write/Read Process is ready
+                ' ErrDisplay hides the progress bar, so an error it shows is not overwritten here.
+                If ProgBar.Visible Then ToolStripStatusLabel2.Text = My.Resources.String15
                 ProgBar.Visible = False
                 ToolStripStatusLabel2.Width = 300
-                ToolStripStatusLabel2.Text = My.Resources.String15
 
             Case 1      ' AZM
                 ProgBar.Maximum = 23
@@ -471,9 +474,10 @@ Partial Public Class frmProgTools
                     End If
                 Next
                 RdWrtwork(False)            ' Write/Read Process is ready
+                ' ErrDisplay hides the progress bar, so an error it shows is not overwritten here.
+                If ProgBar.Visible Then ToolStripStatusLabel2.Text = My.Resources.String15
                 ProgBar.Visible = False
                 ToolStripStatusLabel2.Width = 300
-                ToolStripStatusLabel2.Text = My.Resources.String15
         End Select
     End Sub
 

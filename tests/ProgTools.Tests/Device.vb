@@ -58,6 +58,11 @@ Public Module Device
         End Get
     End Property
 
+    ' Whether the device printed a line with this text since it started, or after its first lines.
+    Public Function Saw(ByVal text As String, Optional ByVal after As Integer = 0) As Boolean
+        Return Log().Skip(after).Any(Function(l) l.Contains(text))
+    End Function
+
     ' The lines the device printed since it started.
     Public Function Log() As List(Of String)
         SyncLock lines

@@ -5,10 +5,6 @@ Imports R = ProgTools.My.Resources
 ' the device stand-in. Tests that end the program are in EndTests.
 Public Class JobTests
 
-    Private Shared Function Log(ByVal text As String) As Boolean
-        Return Device.Log().Any(Function(l) l.Contains(text))
-    End Function
-
     <Fact>
     Public Sub ChooseCentralType()
         Ui.Run(Sub()
@@ -33,11 +29,11 @@ Public Class JobTests
         Ui.Run(Sub()
                    Prog.Connect(5)
                    Ui.Form.Option11.PerformClick()
-                   Ui.WaitFor(Function() Log("channel 126 <- 1   bus 1 chosen"))
+                   Ui.WaitFor(Function() Device.Saw("channel 126 <- 1   bus 1 chosen"))
                    Assert.Equal("1", Prog.Saved("Bus"))
                    Dim before As Integer = Device.Log().Count
                    Ui.Form.Option10.PerformClick()
-                   Ui.WaitFor(Function() Device.Log().Skip(before).Any(Function(l) l.Contains("bus 0 chosen")))
+                   Ui.WaitFor(Function() Device.Saw("bus 0 chosen", before))
                    Assert.Equal("0", Prog.Saved("Bus"))
                End Sub)
     End Sub
@@ -51,7 +47,7 @@ Public Class JobTests
                        Assert.Equal(R.String8, .ToolStripStatusLabel2.Text)
                        Assert.True(.cmdRead.Enabled AndAlso .cmdProg.Enabled AndAlso .cmdReset.Enabled AndAlso .cmdTest0.Enabled)
                    End With
-                   Assert.True(Log("channel 109 -> 32"))
+                   Assert.True(Device.Saw("channel 109 -> 32"))
                End Sub)
     End Sub
 
@@ -71,7 +67,7 @@ Public Class JobTests
                            .ToolStripButtonStop.PerformClick()
                        End Using
                        Assert.True(onSeen)
-                       Assert.True(Log("channel 127 <- 128   track power on"))
+                       Assert.True(Device.Saw("channel 127 <- 128   track power on"))
                        Assert.Equal(R.String18, .ToolStripButtonStop.ToolTipText)
                        Assert.True(.cmdRead.Enabled)
                    End With
@@ -146,7 +142,7 @@ Public Class JobTests
                        .cmdRead.PerformClick()
                        Assert.Equal(R.String11, .ToolStripStatusLabel2.Text)
                        Assert.Equal({50D, 50D}, {.UpDown2.Value, .UpDown4.Value})
-                       Assert.False(Log("parameter 27"))
+                       Assert.False(Device.Saw("parameter 27"))
                    End With
                End Sub)
     End Sub
@@ -186,7 +182,7 @@ Public Class JobTests
                        .Check2.Checked = True
                        .cmdProg.PerformClick()
                        .cmdReset.PerformClick()
-                       Ui.WaitFor(Function() Log("decoder reset to its initial parameters"))
+                       Ui.WaitFor(Function() Device.Saw("decoder reset to its initial parameters"))
                        .cmdRead.PerformClick()
                        Assert.Equal(50D, .UpDown2.Value)
                    End With
@@ -201,10 +197,10 @@ Public Class JobTests
                        .cboType.SelectedIndex = 0
                        .cboServ.SelectedIndex = 3
                        .cmdTest1.PerformClick()
-                       Ui.WaitFor(Function() Log("servo test bits 00001000"))
+                       Ui.WaitFor(Function() Device.Saw("servo test bits 00001000"))
                        Dim before As Integer = Device.Log().Count
                        .cmdTest0.PerformClick()
-                       Ui.WaitFor(Function() Device.Log().Skip(before).Any(Function(l) l.Contains("servo test bits 00000000")))
+                       Ui.WaitFor(Function() Device.Saw("servo test bits 00000000", before))
                    End With
                End Sub)
     End Sub
@@ -240,7 +236,9 @@ Public Class JobTests
                    With Ui.Form
                        .TabControl1.SelectedIndex = 1
                        .azmOpt12.Checked = True
-                       .modiChk1.Checked = False
+                       For Each m In {.modiChk1, .modiChk2, .modiChk3, .modiChk4}
+                           m.Checked = False
+                       Next
                        Assert.True(.azmGrp4.Visible AndAlso .azmGrp4B.Visible AndAlso .azmGrp1D.Visible)
                        .modiChk1.Checked = True
                        Assert.False(.azmGrp1D.Visible OrElse .azmGrp1B.Visible)
@@ -273,7 +271,7 @@ Public Class JobTests
                        Assert.Equal(50D, .azmUpDown1.Value)
                        Assert.Equal({"D", "I", "D", "D", "I", "I", "D", "D"}, {.sw01, .sw02, .sw03, .sw04, .sw05, .sw06, .sw07, .sw08}.Select(Function(b) b.Text).ToArray())
                    End With
-                   Assert.False(Log("parameter 2 selected"))
+                   Assert.False(Device.Saw("parameter 2 selected"))
                End Sub)
     End Sub
 
@@ -294,7 +292,7 @@ Public Class JobTests
                        .cmdProg.PerformClick()
                        Assert.Equal(R.String15, .ToolStripStatusLabel2.Text)
                    End With
-                   Assert.True(Log("parameter 12 = 4"))
+                   Assert.True(Device.Saw("parameter 12 = 4"))
                    Assert.Equal(2, Device.Log().Where(Function(l) l.Contains("parameter 12 selected")).Count())
                End Sub)
     End Sub

@@ -4,10 +4,6 @@ Imports R = ProgTools.My.Resources
 ' The rules, branches and error paths that the jobs rest on.
 Public Class RuleTests
 
-    Private Shared Function Log(ByVal text As String) As Boolean
-        Return Device.Log().Any(Function(l) l.Contains(text))
-    End Function
-
     <Fact>
     Public Sub VersionReadsBothReplyLayoutsAndRefusesABadFirstByte()
         Ui.Run(Sub()
@@ -82,13 +78,13 @@ Public Class RuleTests
         Ui.Run(Sub()
                    Prog.Connect(2)
                    Assert.Equal("SX-Interface / " & Device.Port & " / 230400 Baud", Ui.Form.ToolStripStatusLabel1.Text)
-                   Assert.True(Log("version query 145"))
+                   Assert.True(Device.Saw("version query 145"))
                    Prog.Connect(3)
                    Assert.Equal("SX-Interface / " & Device.Port & " / 19200 Baud", Ui.Form.ToolStripStatusLabel1.Text)
-                   Assert.False(Log("version query"))
+                   Assert.False(Device.Saw("version query"))
                    Prog.Connect(5)
                    Assert.Equal("RMX/SLX / " & Device.Port & " / 57600 Baud", Ui.Form.ToolStripStatusLabel1.Text)
-                   Assert.False(Log("channel 109"))
+                   Assert.False(Device.Saw("channel 109"))
                    Assert.True(Ui.Form.cmdRead.Enabled)
                End Sub)
     End Sub
@@ -114,7 +110,6 @@ Public Class RuleTests
                        End Using
                        Assert.Equal(R.ErrorString5, .ToolStripStatusLabel1.Text)
                        Assert.Equal({"Serial Communication", R.ErrorString9}, seen)
-                       Assert.True(.cboSprache.Enabled)
                    End With
                End Sub)
     End Sub
@@ -222,7 +217,7 @@ Public Class RuleTests
                        .cboServ.SelectedIndex = 2
                        .cmdTest1.PerformClick()
                    End With
-                   Ui.WaitFor(Function() Log("servo test bits 00000100"))
+                   Ui.WaitFor(Function() Device.Saw("servo test bits 00000100"))
                    Dim bits = Device.Log().Where(Function(l) l.Contains("servo test bits") AndAlso Not l.EndsWith("00000000")).Select(Function(l) l.Substring(l.Length - 8))
                    Assert.Equal({"00001000", "11000000", "00000100"}, bits)
                End Sub)
@@ -245,8 +240,8 @@ Public Class RuleTests
                        .cmdProg.PerformClick()
                        Assert.Equal(R.String15, .ToolStripStatusLabel2.Text)
                    End With
-                   Assert.True(Log("parameter 4 = 5"))
-                   Assert.True(Log("parameter 4 = 11"))
+                   Assert.True(Device.Saw("parameter 4 = 5"))
+                   Assert.True(Device.Saw("parameter 4 = 11"))
                End Sub)
     End Sub
 

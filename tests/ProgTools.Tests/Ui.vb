@@ -113,8 +113,8 @@ Public Module Prog
         CType(Field("SerCom"), SerialComm).PortClose()
     End Sub
 
-    ' What a user does: start the device, pick port and central type, Connect, and switch track
-    ' power off when it is on, until the decoder is ready and Read is enabled.
+    ' What a user does: start the device, switch its track power off, pick port and central
+    ' type and Connect, until the decoder is ready and Read is enabled.
     Public Sub Connect(ByVal type As Integer, Optional ByVal options As String = "")
         Disconnect()
         Device.Start(type, options)
@@ -122,11 +122,13 @@ Public Module Prog
     End Sub
 
     Public Sub ConnectTo(ByVal f As frmProgTools, ByVal type As Integer)
+        Dim sc As New SerialComm()
+        Dim ok As Boolean
+        sc.PortIni(Device.Port, 19200)
+        sc.SXwriteCMD(0, 127, 0, CShort(type), ok)
+        sc.PortClose()
         f.cboPort.Text = Device.Port
         f.cboZentrale.SelectedIndex = type - 1
-        Using Later.Once(Function() f.ToolStripButtonStop.Enabled AndAlso f.ToolStripButtonStop.ToolTipText = ProgTools.My.Resources.String17,
-                         Sub() f.ToolStripButtonStop.PerformClick())
-            f.ToolStripButtonNew.PerformClick()
-        End Using
+        f.ToolStripButtonNew.PerformClick()
     End Sub
 End Module
