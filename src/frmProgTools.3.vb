@@ -38,8 +38,6 @@ Partial Public Class frmProgTools
         modiChk3.Visible = False
         modiChk4.Visible = False
 
-      ' Case 2 does not set modiChk3 or modiChk4, so they keep whatever visibility an earlier call
-      ' left.
       Case 2
         azmGrp3.Visible = True
         azmGrp4.Visible = False
@@ -52,6 +50,8 @@ Partial Public Class frmProgTools
         Label1.Visible = True
         modiChk1.Visible = True
         modiChk2.Visible = True
+        modiChk3.Visible = True
+        modiChk4.Visible = False
 
       Case 3
         azmGrp3.Visible = True
@@ -110,7 +110,8 @@ Partial Public Class frmProgTools
         CapMod = True
         SxCnt += 1
       End If
-      If modiChk4.Checked = True Then
+      ' modiChk4 counts only where group 4 exists; variant 2 hides it, ticked or not.
+      If modiChk4.Checked = True And modiChk4.Visible = True Then
         azmGrp4D.Visible = False
         azmGrp4B.Visible = False
         CapMod = True

@@ -123,9 +123,10 @@ Public Class RuleTests
                        For Each m In {.modiChk1, .modiChk2, .modiChk3, .modiChk4}
                            m.Checked = False
                        Next
+                       .azmOpt10.Checked = True
                        .azmOpt11.Checked = True
-                       Assert.True(.azmGrp3D.Visible AndAlso .azmGrp1B.Visible AndAlso .modiChk2.Visible AndAlso .azmCheck05.Visible)
-                       Assert.False(.azmGrp3B.Visible OrElse .azmGrp4.Visible OrElse .azmCheck06.Visible OrElse .azmCheck16.Visible)
+                       Assert.True(.azmGrp3D.Visible AndAlso .azmGrp1B.Visible AndAlso .modiChk2.Visible AndAlso .azmCheck05.Visible AndAlso .modiChk3.Visible AndAlso .azmCheck06.Visible)
+                       Assert.False(.azmGrp3B.Visible OrElse .azmGrp4.Visible OrElse .modiChk4.Visible OrElse .azmCheck16.Visible)
                        .azmOpt12.Checked = True
                        .modiChk1.Checked = True
                        Assert.True(.azmCheck05.Visible AndAlso .azmCheck16.Visible AndAlso .azmCheck11.Visible)
@@ -139,6 +140,13 @@ Public Class RuleTests
                        .azmOpt10.Checked = True
                        Assert.False(.modiChk1.Visible OrElse .azmGrp1B.Visible OrElse .azmCheck16.Visible)
                        Assert.True(.azmGrp1D.Visible)
+                       ' From variant 3 to 2, a ticked modiChk4 no longer counts.
+                       .azmOpt12.Checked = True
+                       For Each m In {.modiChk1, .modiChk2, .modiChk3}
+                           m.Checked = False
+                       Next
+                       .azmOpt11.Checked = True
+                       Assert.False(.modiChk4.Visible OrElse .azmCheck16.Visible)
                    End With
                End Sub)
     End Sub
