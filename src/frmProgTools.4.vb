@@ -527,6 +527,8 @@ Partial Public Class frmProgTools
                 offset = 17
             Case 6
                 offset = 20
+            Case 7
+                offset = 23
         End Select
         ' For types 4 and 5, the paired entries 4 and 5 use the type-3 layout and addressing. s =
         ' 4 stays 4 and s = 5 becomes 6, while offset keeps the value picked for the original
@@ -542,17 +544,18 @@ Partial Public Class frmProgTools
             End If
         End If
 
-        ' offset is 3 * s + 2 for indices 0 to 6. For example, with a type-2 decoder and s = 1:
-        ' offset is 5, Check2 to Check4 get tags 7, 8 and 9, tmp1 is 24, and Check6 and Check7 get
-        ' 29 and 30. With type 3 and s = 1, tmp1 is 5, so Check6 and Check7 get 10 and 11.
+        ' offset is 3 * s + 2, the first parameter of servo s. For example, with a type-2 decoder
+        ' and s = 1: Check2 to Check4 get tags 5, 6 and 7, tmp1 is 24, and Check6 and Check7 get
+        ' 29 and 30. With type 3 and s = 1, tmp1 is 5, so Check2 to Check7 get 7 to 11.
         If adr = 3 Then
             tmp1 = CShort(s * offset)
+            offset = tmp1 + 2
         Else
             tmp1 = CShort((s * 2) + 22)
         End If
-        Check2.Tag = CShort(s * offset) + 2
-        Check3.Tag = CShort(s * offset) + 3
-        Check4.Tag = CShort(s * offset) + 4
+        Check2.Tag = offset
+        Check3.Tag = offset + 1
+        Check4.Tag = offset + 2
         Check6.Tag = tmp1 + 5
         Check7.Tag = tmp1 + 6
 

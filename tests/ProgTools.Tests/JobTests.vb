@@ -99,13 +99,16 @@ Public Class JobTests
                    Prog.Disconnect()
                    With Ui.Form
                        .TabControl1.SelectedIndex = 0
+                       .cboType.SelectedIndex = 0
+                       .cboServ.SelectedIndex = 7
+                       Assert.Equal({23, 24, 25, 41, 42}, {.Check2.Tag, .Check3.Tag, .Check4.Tag, .Check6.Tag, .Check7.Tag}.Select(Function(o) CInt(o)).ToArray())
                        .cboType.SelectedIndex = 3
                        .cboServ.SelectedIndex = 4
                        Assert.Equal("Servo5+6", .cboServ.Text)
                        Assert.Equal({58, 59, 60, 61, 62}, {.Check2.Tag, .Check3.Tag, .Check4.Tag, .Check6.Tag, .Check7.Tag}.Select(Function(o) CInt(o)).ToArray())
                        Assert.True(.cmdTest3.Visible)
                        .cboServ.SelectedIndex = 1
-                       Assert.Equal({7, 8, 9, 29, 30}, {.Check2.Tag, .Check3.Tag, .Check4.Tag, .Check6.Tag, .Check7.Tag}.Select(Function(o) CInt(o)).ToArray())
+                       Assert.Equal({5, 6, 7, 29, 30}, {.Check2.Tag, .Check3.Tag, .Check4.Tag, .Check6.Tag, .Check7.Tag}.Select(Function(o) CInt(o)).ToArray())
                        Assert.False(.cmdTest3.Visible OrElse .Check6.Visible)
                    End With
                End Sub)
