@@ -458,13 +458,13 @@ Partial Public Class frmProgTools
 
                 Dim tmp As Byte
                 ' This loop polls register 106 every 300 ms until bit 5 (value 32) is set, and the
-                ' command buttons are enabled only while that bit is set. The loop exits only on
-                ' that bit; IstVerbunden is updated but not tested inside it.
+                ' command buttons are enabled only while that bit is set. It also ends when the
+                ' connection is lost, or when a handler run during the wait clears IstVerbunden.
                 Do
-                    Dim tf As Boolean = True
+                    Dim tf As Boolean = SerCom.SerialPort1.IsOpen
                     SerCom.SXreadCMD(sxBus, 106, tmp, CShort(zC), tf)
-                    ' tf goes in as True, and its value after the call is taken as the connection
-                    ' state.
+                    ' tf goes in as True while the port is open, and its value after the call is
+                    ' taken as the connection state.
                     IstVerbunden = tf
                     If (tmp And 32) > 0 Then
                         tf = True
@@ -491,8 +491,9 @@ Partial Public Class frmProgTools
                     End If
                     Application.DoEvents()
                     Verzoegerung(300)
-                Loop
+                Loop While IstVerbunden
 
+                If Not IstVerbunden Then Exit While
 
                 Dim tf2 As Boolean = True
                 ' Once the bit is seen, 0 is written to address 0, the end is announced, and the

@@ -43,13 +43,14 @@ Public Class Peer
                                      End Function, TaskCreationOptions.LongRunning)
     End Function
 
-    ' In the background: answers every two-byte read frame with value and ignores writes.
-    Public Sub AnswerReads(ByVal value As Byte)
+    ' In the background: answers every two-byte read frame with value(address) and ignores writes.
+    Public Sub AnswerReads(ByVal value As Func(Of Byte, Byte))
         Dim t As New Thread(Sub()
                                 Try
                                     Do
-                                        If Take(2)(0) < 128 Then
-                                            farOut.WriteByte(value)
+                                        Dim address As Byte = Take(2)(0)
+                                        If address < 128 Then
+                                            farOut.WriteByte(value(address))
                                             farOut.Flush()
                                         End If
                                     Loop

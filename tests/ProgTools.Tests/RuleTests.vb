@@ -60,7 +60,7 @@ Public Class RuleTests
         Ui.Run(Sub()
                    Prog.Disconnect()
                    Using p As New Peer()
-                       p.AnswerReads(0)
+                       p.AnswerReads(Function(a) 0)
                        With Ui.Form
                            .cboPort.Text = Device.Port
                            .cboZentrale.SelectedIndex = 4
@@ -111,6 +111,35 @@ Public Class RuleTests
                        Assert.Equal(R.ErrorString5, .ToolStripStatusLabel1.Text)
                        Assert.Equal({"Serial Communication", R.ErrorString9}, seen)
                    End With
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WaitForTheDecoderEndsWhenThePortIsLost()
+        Ui.Run(Sub()
+                   Prog.Disconnect()
+                   Dim seen As New List(Of String)
+                   Using p As New Peer()
+                       ' Programming mode on, track power off, and the decoder never ready.
+                       p.AnswerReads(Function(a) If(a = 109, CByte(32), CByte(0)))
+                       With Ui.Form
+                           .cboPort.Text = Device.Port
+                           .cboZentrale.SelectedIndex = 2
+                           ' While the program waits, the user connects again on a port that won't open.
+                           Using Later.Answer(R.ErrorString9, "OK", AddressOf seen.Add)
+                               Using Later.Once(Function() .ToolStripStatusLabel2.Text = R.String7,
+                                                Sub()
+                                                    .cboPort.Text = "/dev/ttyUSB99"
+                                                    .ToolStripButtonNew.PerformClick()
+                                                End Sub)
+                                   .ToolStripButtonNew.PerformClick()
+                               End Using
+                           End Using
+                           Assert.Equal({R.ErrorString9}, seen)
+                           Assert.Equal({R.ErrorString5, ""}, {.ToolStripStatusLabel1.Text, .ToolStripStatusLabel2.Text})
+                           Assert.False(.cmdRead.Enabled)
+                       End With
+                   End Using
                End Sub)
     End Sub
 
