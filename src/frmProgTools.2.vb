@@ -149,8 +149,7 @@ Partial Public Class frmProgTools
 
     Private Sub frmProgTools_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
 
-        ' CancelEnde is set by a language restart or by a refused close; once set, every later
-        ' close skips saving and the power check.
+        ' CancelEnde is set by a language restart, whose close skips saving and the power check.
         If CancelEnde Then
             Exit Sub
         Else
@@ -178,12 +177,12 @@ Partial Public Class frmProgTools
             If MessageBox.Show(Me, My.Resources.ErrorString6, My.Resources.ErrorString7, MessageBoxButtons.OKCancel, _
                 MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Cancel Then
                 e.Cancel = True
-                CancelEnde = True
             End If
         End If
 
-        ' End stops the process at once, so the port is closed here first.
-        If Not (CancelEnde) Then
+        ' End stops the process at once, so the port is closed here first; a refused close keeps
+        ' both.
+        If Not (e.Cancel) Then
             SerCom.SerialPort1.Close()
             End
         End If

@@ -436,6 +436,7 @@ Partial Public Class frmProgTools
                 SerCom.SXwriteCMD(sxBus, 1, 0, zC, Flag0) '' STOP if you swith the screen to ON and sensor in sniffer 
                 If Flag0 = False Then
                     ErrDisplay("cmdDmyRstw1")
+                    RdWrtwork(False)
                     Exit Sub
                 End If
                 Verzoegerung(500)
@@ -515,9 +516,9 @@ Partial Public Class frmProgTools
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Close()
 
-        ' Close always runs. Only when CancelEnde is False does End then stop the whole process at
-        ' once.
-        If CancelEnde = True Then
+        ' Close always runs. A refused close leaves the form shown; otherwise, unless CancelEnde is
+        ' set, End then stops the whole process at once.
+        If CancelEnde = True Or Visible Then
         Else
             End 'Spannung immer aufbehalten
         End If

@@ -33,6 +33,8 @@ Public Module Child
                 f.cboType.SelectedIndex = 1
                 f.TabControl1.SelectedIndex = 1
                 f.Left = 40
+                Later.Answer(R.ErrorString7, "Cancel", noted)
+                f.cmdClose.PerformClick()
                 Later.Answer(R.ErrorString7, "OK", noted)
                 f.cmdClose.PerformClick()
                 Say("not ended")

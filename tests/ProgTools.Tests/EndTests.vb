@@ -18,13 +18,13 @@ Public Class EndTests
         Return If(File.Exists(outFile), File.ReadAllLines(outFile), New String() {})
     End Function
 
-    ' Job 18: closing while the decoder is ready asks first, then saves the settings and ends;
-    ' the next start finds them.
+    ' Job 18: closing while the decoder is ready asks first, a refused close keeps the program,
+    ' the next close asks again, then saves the settings and ends; the next start finds them.
     <Fact>
     Public Sub CloseAsksWhileTheDecoderIsReadyAndSavesTheSettings()
         Ui.Run(Sub() Prog.Disconnect())
         Device.Start(5)
-        Assert.Equal({"asked Close program"}, RunChild("close"))
+        Assert.Equal({"asked Close program", "asked Close program"}, RunChild("close"))
         Assert.Contains(Device.Log(), Function(l) l.Contains("channel 106 -> 32"))
         File.Delete(outFile)
         Assert.Equal({"4 1 1 True 40 " & GetSettingFrom("pT") & " Read"}, RunChild("show"))
