@@ -547,7 +547,7 @@ Partial Public Class frmProgTools
 
         ' offset is 3 * s + 2, the first parameter of servo s. For example, with a type-2 decoder
         ' and s = 1: Check2 to Check4 get tags 5, 6 and 7, tmp1 is 24, and Check6 and Check7 get
-        ' 29 and 30. With type 3 and s = 1, tmp1 is 5, so Check2 to Check7 get 7 to 11.
+        ' 29 and 30. With type 3 and s = 1, tmp1 is 5, so Check2, 3, 4, 6 and 7 get 7 to 11.
         If adr = 3 Then
             tmp1 = CShort(s * offset)
             offset = tmp1 + 2
