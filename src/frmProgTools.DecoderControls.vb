@@ -510,7 +510,7 @@ Partial Public Class frmProgTools
     Private Sub cboServ_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboServ.SelectedIndexChanged
         Dim tmp1 As Short
         Dim offset As Short
-        Dim adr As Short = CShort(dt)
+        Dim layoutType As Short = CShort(dt)
         Dim s As Short = CShort(cboServ.SelectedIndex)
 
         Select Case s
@@ -537,7 +537,7 @@ Partial Public Class frmProgTools
         If dt = 4 Or dt = 5 Then
             If s = 4 Or s = 5 Then
                 sd8GUI(3)
-                adr = 3
+                layoutType = 3
                 tmp1 = CShort(s - 4)
                 s += tmp1
             Else
@@ -548,7 +548,7 @@ Partial Public Class frmProgTools
         ' offset is 3 * s + 2, the first parameter of servo s. For example, with a type-2 decoder
         ' and s = 1: Check2 to Check4 get tags 5, 6 and 7, tmp1 is 24, and Check6 and Check7 get
         ' 29 and 30. With type 3 and s = 1, tmp1 is 5, so Check2, 3, 4, 6 and 7 get 7 to 11.
-        If adr = 3 Then
+        If layoutType = 3 Then
             tmp1 = CShort(s * offset)
             offset = tmp1 + 2
         Else
@@ -626,20 +626,20 @@ Partial Public Class frmProgTools
         Dim dw As Byte
         Dim dw1 As Byte
         Dim tf As Boolean
-        Dim adr As Integer = dt
+        Dim layoutType As Integer = dt
         Dim serv As Integer = cboServ.SelectedIndex
 
         ' For types 4 and 5, the paired entries 4 and 5 are driven as type 3 with servo 2 or 3.
         ' All single servos are driven as type 2.
         If dt = 4 Or dt = 5 Then
             If serv = 4 Or serv = 5 Then
-                adr = 3
+                layoutType = 3
                 serv -= 2
             Else
-                adr = 2
+                layoutType = 2
             End If
         End If
-        Select Case adr
+        Select Case layoutType
             Case 1, 2
                 ' This gives one bit per servo; for example, servo index 3 sends 8. Any Index
                 ' other than 0 sends the same bit, so Test 2 and Test 3 act like Test 1 here.

@@ -164,15 +164,15 @@ Partial Public Class frmProgTools
         bOpt = CInt(sxBus)
         tabix = CInt(TabControl1.SelectedIndex)
 
-        Dim Senni As Boolean
-        Dim dummy As Byte
+        Dim serialOK As Boolean
+        Dim regValue As Byte
         ' Address 0 is written and address 106 read while the port is still open.
-        SerCom.SXwriteCMD(sxBus, 0, 0, zC, Senni)
-        SerCom.SXreadCMD(sxBus, 106, dummy, zC, Senni)
+        SerCom.SXwriteCMD(sxBus, 0, 0, zC, serialOK)
+        SerCom.SXreadCMD(sxBus, 106, regValue, zC, serialOK)
 
         ' Bit 32 of address 106 decides whether the user is asked before closing; Cancel keeps the
         ' form open.
-        If dummy And 32 Then
+        If regValue And 32 Then
             System.Media.SystemSounds.Exclamation.Play()
             If MessageBox.Show(Me, My.Resources.ErrorString6, My.Resources.ErrorString7, MessageBoxButtons.OKCancel, _
                 MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Cancel Then
@@ -327,11 +327,9 @@ Partial Public Class frmProgTools
                 SaveSetting("SD8V2", "setup", "CultInfo", "ja-JP")
         End Select
 
-        Dim LanChgfx = MessageBox.Show(Me, My.Resources.ErrorString2, Me.Text, MessageBoxButtons.OKCancel, _
-            MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
-
         ' The new language is already saved, so it also applies on the next start after Cancel.
-        If LanChgfx = DialogResult.Cancel Then Exit Sub
+        If MessageBox.Show(Me, My.Resources.ErrorString2, Me.Text, MessageBoxButtons.OKCancel, _
+            MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Cancel Then Exit Sub
 
         If SerCom.SerialPort1.IsOpen Then SerCom.SerialPort1.Close()
 
@@ -344,9 +342,9 @@ Partial Public Class frmProgTools
 
     Private Sub ToolStripButtonNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButtonNew.Click
 
-        Dim dummy As Byte
+        Dim regValue As Byte
         Dim vers As Single, prot As String
-        Dim Senni As Boolean
+        Dim serialOK As Boolean
 
         cmdRead.Enabled = False
         cmdProg.Enabled = False
@@ -373,9 +371,9 @@ Partial Public Class frmProgTools
         If (zC = 1 Or zC = 2) Then
 
             prot = ""
-            SerCom.Version(129, dummy, vers, prot, Senni)
+            SerCom.Version(129, regValue, vers, prot, serialOK)
 
-            If Not Senni Then
+            If Not serialOK Then
                 ToolStripStatusLabel1.Text = My.Resources.String21 'Kein Interface gefunden
                 Exit Sub
             End If
@@ -383,8 +381,8 @@ Partial Public Class frmProgTools
             Dim s = "FCC "
 
             ' A reply of 252 triggers a second query at 145 and the Mini label.
-            If dummy = 252 Then
-                SerCom.Version(145, dummy, vers, prot, Senni)
+            If regValue = 252 Then
+                SerCom.Version(145, regValue, vers, prot, serialOK)
                 s = "MiniFCC "
             End If
             ToolStripStatusLabel1.Text = s & "Vers." & FormatNumber(vers, 2) & " / " & portname & " / 230400 Baud"
@@ -398,32 +396,32 @@ Partial Public Class frmProgTools
             ' For type 5, address 127 is flipped between 0 and 128 and read back after 300 ms; if
             ' the value does not follow, programming over this bus is refused. Example: read 0,
             ' write 128, expect 128.
-            SerCom.SXreadCMD(sxBus, 127, dummy, 5, Senni)
-            SerCom.SXwriteCMD(sxBus, 126, 0, 5, Senni)
-            Dim dm1 As Byte
-            SerCom.SXreadCMD(sxBus, 127, dm1, 5, Senni)
-            If dm1 = 0 Then
-                dummy = 128
+            SerCom.SXreadCMD(sxBus, 127, regValue, 5, serialOK)
+            SerCom.SXwriteCMD(sxBus, 126, 0, 5, serialOK)
+            Dim readBack As Byte
+            SerCom.SXreadCMD(sxBus, 127, readBack, 5, serialOK)
+            If readBack = 0 Then
+                regValue = 128
             Else
-                dummy = 0
+                regValue = 0
             End If
-            SerCom.SXwriteCMD(sxBus, 127, dummy, 5, Senni)
+            SerCom.SXwriteCMD(sxBus, 127, regValue, 5, serialOK)
             Verzoegerung(300)
-            SerCom.SXreadCMD(sxBus, 127, dm1, 5, Senni)
-            If dm1 <> dummy Then
+            SerCom.SXreadCMD(sxBus, 127, readBack, 5, serialOK)
+            If readBack <> regValue Then
                 ToolStripStatusLabel2.Text = My.Resources.String19 'Programmieren mit SXBus nicht möglich
                 Exit Sub
             End If
 
             ' This writes back the value read before the test, and the next line restores the
             ' chosen bus number at address 126.
-            If dm1 = 0 Then
-                dummy = 128
+            If readBack = 0 Then
+                regValue = 128
             Else
-                dummy = 0
+                regValue = 0
             End If
-            SerCom.SXwriteCMD(sxBus, 127, dummy, 5, Senni)
-            SerCom.SXwriteCMD(sxBus, 126, sxBus, 5, Senni)
+            SerCom.SXwriteCMD(sxBus, 127, regValue, 5, serialOK)
+            SerCom.SXwriteCMD(sxBus, 126, sxBus, 5, serialOK)
 
             ToolStripStatusLabel1.Text = "RMX/SLX / " & portname & " / " & baudspeed & " Baud"
 
@@ -434,11 +432,11 @@ Partial Public Class frmProgTools
 
 Weiter1503:
 
-        SerCom.SXreadCMD(sxBus, 109, dummy, zC, Senni)
+        SerCom.SXreadCMD(sxBus, 109, regValue, zC, serialOK)
 
-        If Not Senni Then NoConnect() : Exit Sub
+        If Not serialOK Then NoConnect() : Exit Sub
 
-        If (dummy And 32) <> 32 Then  'Betriebsmodus Programmiermodus aktiv?
+        If (regValue And 32) <> 32 Then  'Betriebsmodus Programmiermodus aktiv?
             ToolStripStatusLabel2.Text = My.Resources.String20 'Decoder nicht im Programmiermodus
             Exit Sub
         End If
@@ -451,10 +449,10 @@ Weiter1503:
 
 Weiter1504:
 
-        ' SpgCheck sets Senni; false means the power state could not be read.
-        SpgCheck(Senni)
+        ' SpgCheck sets serialOK; false means the power state could not be read.
+        SpgCheck(serialOK)
 
-        If Not Senni Then NoConnect() : Exit Sub
+        If Not serialOK Then NoConnect() : Exit Sub
 
         DecProg()
 
@@ -473,20 +471,20 @@ Weiter1504:
     Private Sub ToolStripButtonStop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButtonStop.Click
 
         Dim ddat As Byte
-        Dim Senni As Boolean
+        Dim serialOK As Boolean
 
         ' Power toggles: 0 is written when it is on and 128 when it is off.
         If SpgEin Then
-            ddat = 0 : Senni = False
+            ddat = 0 : serialOK = False
         Else
-            ddat = 128 : Senni = True
+            ddat = 128 : serialOK = True
         End If
 
-        SerCom.SXwriteCMD(sxBus, 127, ddat, zC, Senni)
+        SerCom.SXwriteCMD(sxBus, 127, ddat, zC, serialOK)
 
-        SpgCheck(Senni)
+        SpgCheck(serialOK)
 
-        If Not Senni Then NoConnect() : Exit Sub
+        If Not serialOK Then NoConnect() : Exit Sub
 
         DecProg()
 
@@ -535,7 +533,7 @@ Weiter1504:
     End Sub
     Private Sub Option10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Option10.CheckedChanged
 
-        Dim Senni As Boolean
+        Dim serialOK As Boolean
 
         ' CheckedChanged also fires on the button being cleared; only the newly checked one acts.
         If Not Option10.Checked Then Exit Sub
@@ -545,13 +543,13 @@ Weiter1504:
         bOpt = CInt(sxBus)
 
         ' Only type 5 is sent the bus number at address 126.
-        If zC = 5 Then SerCom.SXwriteCMD(sxBus, 126, sxBus, zC, Senni)
+        If zC = 5 Then SerCom.SXwriteCMD(sxBus, 126, sxBus, zC, serialOK)
 
     End Sub
 
     Private Sub Option11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Option11.CheckedChanged
 
-        Dim Senni As Boolean
+        Dim serialOK As Boolean
 
         If Not Option11.Checked Then Exit Sub
 
@@ -559,7 +557,7 @@ Weiter1504:
 
         bOpt = CInt(sxBus)
 
-        If zC = 5 Then SerCom.SXwriteCMD(sxBus, 126, sxBus, zC, Senni)
+        If zC = 5 Then SerCom.SXwriteCMD(sxBus, 126, sxBus, zC, serialOK)
 
     End Sub
 
@@ -573,19 +571,19 @@ Weiter1504:
         If zC = 1 Or zC = 2 Then baudspeed = 230400
         If zC = 3 Or zC = 4 Then baudspeed = 19200
 
-        Dim oprt As Boolean
+        Dim busChoice As Boolean
 
         If cboZentrale.SelectedIndex = 2 Or cboZentrale.SelectedIndex = 3 Then
-            oprt = False
+            busChoice = False
         Else
-            oprt = True
+            busChoice = True
         End If
 
         ' Bus 0 is selected before the options are hidden, so types 3 and 4 never stay on bus 1.
         Option10.Checked = True
 
-        Option11.Visible = oprt
-        Option10.Enabled = oprt
+        Option11.Visible = busChoice
+        Option10.Enabled = busChoice
 
     End Sub
 
