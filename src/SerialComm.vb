@@ -132,11 +132,11 @@ Public Class SerialComm
                 sTF = False
             ElseIf rxData(0) = 97 Then
                 'Altgeräte-Version kann nur Versionsnummer zurückgeben
-                vers = rxData(5) + CDbl(rxData(4) / 100)
+                vers = rxData(5) + rxData(4) / 100
             Else
                 code = rxData(1)
                 ' For example, bytes 2 and 3 of 3 and 12 give vers 3.12.
-                vers = rxData(2) + CDbl(rxData(3) / 100)
+                vers = rxData(2) + rxData(3) / 100
                 'Verarbeitung der Herstellerkennung
                 'Bytes: 4,5
                 jahr = rxData(4) And &H1F '00011111

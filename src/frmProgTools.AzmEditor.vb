@@ -161,7 +161,7 @@ Partial Public Class frmProgTools
 
     For Each c As Control In obj1.Controls
       If TypeOf c Is Button Then
-        With CType(c, System.Windows.Forms.Button)
+        With c
           For Ix1 = 1 To 8
             If .Tag = Ix1 Then
               ' Tests bit Ix1 - 1 of Wert: Tag 1 checks mask 1, Tag 8 checks mask 128. A button
@@ -187,7 +187,7 @@ Partial Public Class frmProgTools
 
     For Each c As Control In obj1.Controls
       If TypeOf c Is Button Then
-        With CType(c, System.Windows.Forms.Button)
+        With c
           For Ix1 = 1 To 8
             If .Tag = Ix1 Then
               If (CLng(Wert) And CLng(2 ^ (Ix1 - 1))) = Pow(2, Ix1 - 1) Then
@@ -216,7 +216,7 @@ Partial Public Class frmProgTools
       With CType(MyCtrlArr, System.Windows.Forms.NumericUpDown)
         Try
           ' Each NumericUpDown's Tag holds its index into sxDat.
-          .Value = CInt(sxDat(CInt(.Tag)))
+          .Value = sxDat(CInt(.Tag))
         Catch ex As Exception
           ' The fallback is UpDown1's Minimum for every control. It must lie within this control's
           ' range, or the assignment throws from inside the Catch.

@@ -360,8 +360,8 @@ Partial Public Class frmProgTools
         DecoderType = dt
         ' sd8GUI runs before SetServComb. SetServComb raises cboServ_SelectedIndexChanged, which
         ' calls sd8GUI again for types 4 and 5, so the per-servo layout decides the final screen.
-        sd8GUI(CShort(dt))       'GUI an Dekodertyp anpassen
-        SetServComb(CShort(dt))
+        sd8GUI(dt)       'GUI an Dekodertyp anpassen
+        SetServComb(dt)
     End Sub
     ''' <summary>
     ''' f shows the third and fourth setting rows (Check6/UpDown6 and Check7/UpDown7). p shows Test
@@ -462,7 +462,7 @@ Partial Public Class frmProgTools
                 ' connection is lost, or when a handler run during the wait clears IstVerbunden.
                 Do
                     Dim tf As Boolean = SerCom.SerialPort1.IsOpen
-                    SerCom.SXreadCMD(sxBus, 106, tmp, CShort(zC), tf)
+                    SerCom.SXreadCMD(sxBus, 106, tmp, zC, tf)
                     ' tf goes in as True while the port is open, and its value after the call is
                     ' taken as the connection state.
                     IstVerbunden = tf
@@ -499,7 +499,7 @@ Partial Public Class frmProgTools
                 ' Once the bit is seen, 0 is written to address 0, the end is announced, and the
                 ' outer loop is left. The method therefore finishes after at most one wait for the
                 ' bit.
-                SerCom.SXwriteCMD(sxBus, 0, 0, CShort(zC), tf2)
+                SerCom.SXwriteCMD(sxBus, 0, 0, zC, tf2)
 
                 Me.ToolStripStatusLabel2.Text = My.Resources.String8
                 System.Media.SystemSounds.Asterisk.Play()
@@ -510,8 +510,8 @@ Partial Public Class frmProgTools
     Private Sub cboServ_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboServ.SelectedIndexChanged
         Dim tmp1 As Short
         Dim offset As Short
-        Dim layoutType As Short = CShort(dt)
-        Dim s As Short = CShort(cboServ.SelectedIndex)
+        Dim layoutType As Short = dt
+        Dim s As Short = cboServ.SelectedIndex
 
         Select Case s
             Case 0
@@ -538,10 +538,10 @@ Partial Public Class frmProgTools
             If s = 4 Or s = 5 Then
                 sd8GUI(3)
                 layoutType = 3
-                tmp1 = CShort(s - 4)
+                tmp1 = s - 4
                 s += tmp1
             Else
-                sd8GUI(CShort(dt - 3))
+                sd8GUI(dt - 3)
             End If
         End If
 
@@ -549,10 +549,10 @@ Partial Public Class frmProgTools
         ' and s = 1: Check2 to Check4 get tags 5, 6 and 7, tmp1 is 24, and Check6 and Check7 get
         ' 29 and 30. With type 3 and s = 1, tmp1 is 5, so Check2, 3, 4, 6 and 7 get 7 to 11.
         If layoutType = 3 Then
-            tmp1 = CShort(s * offset)
+            tmp1 = s * offset
             offset = tmp1 + 2
         Else
-            tmp1 = CShort((s * 2) + 22)
+            tmp1 = (s * 2) + 22
         End If
         Check2.Tag = offset
         Check3.Tag = offset + 1
@@ -561,7 +561,7 @@ Partial Public Class frmProgTools
         Check7.Tag = tmp1 + 6
 
         Dim tf As Boolean
-        SerCom.SXwriteCMD(sxBus, 0, 0, CShort(zC), tf)
+        SerCom.SXwriteCMD(sxBus, 0, 0, zC, tf)
     End Sub
     Private Sub UpDown0_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpDown0.ValueChanged
         'Check Position
@@ -650,7 +650,7 @@ Partial Public Class frmProgTools
                     dw1 = dw
                 End If
 
-                SerCom.SXwriteCMD(sxBus, 0, dw1, CShort(zC), tf)
+                SerCom.SXwriteCMD(sxBus, 0, dw1, zC, tf)
             Case 3
                 'AZM-Dekoder(1,2,4 Servos)
                 dw = CByte((2 ^ (serv * 2)) * Index)
@@ -659,7 +659,7 @@ Partial Public Class frmProgTools
                 Else
                     dw1 = dw
                 End If
-                SerCom.SXwriteCMD(sxBus, 0, dw1, CShort(zC), tf)
+                SerCom.SXwriteCMD(sxBus, 0, dw1, zC, tf)
         End Select
     End Sub
     Private Sub cmdTest0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTest0.Click

@@ -161,8 +161,8 @@ Partial Public Class frmProgTools
         zCode = zC
         DecoderType = dt
         serport = portname
-        bOpt = CInt(sxBus)
-        tabix = CInt(TabControl1.SelectedIndex)
+        bOpt = sxBus
+        tabix = TabControl1.SelectedIndex
 
         Dim serialOK As Boolean
         Dim regValue As Byte
@@ -294,7 +294,7 @@ Partial Public Class frmProgTools
         cboPort.Items.Clear()
         For Each portItem As String In My.Computer.Ports.SerialPortNames
             cboPort.Items.Add(portItem)
-            If portItem.ToString = portname Then indx = i
+            If portItem = portname Then indx = i
             i += 1
         Next
 
@@ -540,7 +540,7 @@ Weiter1504:
 
         sxBus = 0
 
-        bOpt = CInt(sxBus)
+        bOpt = sxBus
 
         ' Only type 5 is sent the bus number at address 126.
         If zC = 5 Then SerCom.SXwriteCMD(sxBus, 126, sxBus, zC, serialOK)
@@ -555,7 +555,7 @@ Weiter1504:
 
         sxBus = 1
 
-        bOpt = CInt(sxBus)
+        bOpt = sxBus
 
         If zC = 5 Then SerCom.SXwriteCMD(sxBus, 126, sxBus, zC, serialOK)
 
