@@ -385,7 +385,7 @@ Partial Public Class frmProgTools
                 SerCom.Version(145, regValue, vers, prot, serialOK)
                 s = "MiniFCC "
             End If
-            ToolStripStatusLabel1.Text = s & "Vers." & FormatNumber(vers, 2) & " / " & portname & " / 230400 Baud"
+            ToolStripStatusLabel1.Text = s & "Vers." & FormatNumber(vers, 2) & " / " & portname & " / " & baudspeed & " Baud"
 
             GoTo Weiter1503
 
