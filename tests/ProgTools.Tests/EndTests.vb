@@ -18,7 +18,7 @@ Public Class EndTests
         Return If(File.Exists(outFile), File.ReadAllLines(outFile), New String() {})
     End Function
 
-    ' Job 18: closing while the decoder is ready asks first, a refused close keeps the program,
+    ' Closing while the decoder is ready asks first, a refused close keeps the program,
     ' the next close asks again, then saves the settings and ends; the next start finds them.
     <Fact>
     Public Sub CloseAsksWhileTheDecoderIsReadyAndSavesTheSettings()
@@ -37,7 +37,7 @@ Public Class EndTests
         Return values.Substring(start, values.IndexOf("<", start) - start).Trim()
     End Function
 
-    ' Job 19: a serial call that fails after the device stopped shows the serial error and ends.
+    ' A serial call that fails after the device stopped shows the serial error and ends.
     <Fact>
     Public Sub LineFailureShowsTheSerialErrorAndEnds()
         Ui.Run(Sub() Prog.Disconnect())
@@ -48,7 +48,7 @@ Public Class EndTests
         Assert.StartsWith("asked ", seen(1))
     End Sub
 
-    ' Job 4: choosing Deutsch saves de-DE, confirms and restarts in German.
+    ' Choosing Deutsch saves de-DE, confirms and restarts in German.
     <Fact>
     Public Sub LanguageChoiceSavesAndRestartsInThatLanguage()
         Ui.Run(Sub() Prog.Disconnect())

@@ -3,7 +3,7 @@ Imports System.Threading
 Imports ProgTools
 
 Public Class StartTests
-    ' Job 1: the start makes the default frmProgTools its main form; it opens with the texts and
+    ' The start makes the default frmProgTools its main form; it opens with the texts and
     ' lists of the saved culture (en-GB while none is saved).
     <Fact>
     Public Sub StartShowsTheDefaultFormInTheSavedLanguage()

@@ -1,9 +1,9 @@
 Imports ProgTools
 Imports R = ProgTools.My.Resources
 
-' One test a job of ../../../shared/JOBS.md, run as a user runs it on the default form, against
+' One test for each use of the program, run as a user runs it on the default form, against
 ' the device stand-in. Tests that end the program are in EndTests.
-Public Class JobTests
+Public Class UseTests
 
     <Fact>
     Public Sub ChooseCentralType()
