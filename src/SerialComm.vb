@@ -76,8 +76,8 @@ Public Class SerialComm
         Dim txData As Byte()
         ReDim txData(1)
         Dim txX As Integer
-        Dim jahr As Byte
-        Dim tag As Byte
+        Dim day As Byte
+        Dim month As Byte
         Dim rxData As Byte()
         ' The reply is always 7 bytes. Byte 0 selects the layout: 97 for the old layout, 243 for
         ' the new one, and anything else counts as a fault.
@@ -139,16 +139,16 @@ Public Class SerialComm
                 vers = rxData(2) + rxData(3) / 100
                 'Verarbeitung der Herstellerkennung
                 'Bytes: 4,5
-                jahr = rxData(4) And &H1F '00011111
-                ' Byte 4 holds jahr in bits 0-4 and tag bits 0-2 in bits 5-7. Byte 5 holds tag bit
-                ' 3 in bit 0 and the year offset from 2000 in bits 1-7. For example, 0x4F and 0x2B
-                ' give "15.10.2021".
-                tag = Int(rxData(4) / 32)
+                day = rxData(4) And &H1F '00011111
+                ' Byte 4 holds day in bits 0-4 and month bits 0-2 in bits 5-7. Byte 5 holds month
+                ' bit 3 in bit 0 and the year offset from 2000 in bits 1-7. For example, 0x4F and
+                ' 0x2B give "15.10.2021".
+                month = Int(rxData(4) / 32)
                 Dim hilf As Byte
                 hilf = rxData(5)
-                If (hilf And &H1) = 1 Then tag = tag + 8
+                If (hilf And &H1) = 1 Then month = month + 8
                 hilf = hilf \ 2
-                datum = Trim(Str(jahr)) & "." & Trim(Str(tag)) & "." & Trim(Str(2000 + hilf))
+                datum = Trim(Str(day)) & "." & Trim(Str(month)) & "." & Trim(Str(2000 + hilf))
             End If
         End If
     End Sub
