@@ -364,28 +364,28 @@ Partial Public Class frmProgTools
         SetServComb(dt)
     End Sub
     ''' <summary>
-    ''' f shows the third and fourth setting rows (Check6/UpDown6 and Check7/UpDown7). p shows Test
-    ''' 2 and Test 3. Types 1 and 4 show neither, types 2 and 5 show the rows, and type 3 shows
-    ''' both. Any other value hides all of them.
+    ''' showRows shows the third and fourth setting rows (Check6/UpDown6 and Check7/UpDown7).
+    ''' showTests shows Test 2 and Test 3. Types 1 and 4 show neither, types 2 and 5 show the rows,
+    ''' and type 3 shows both. Any other value hides all of them.
     ''' </summary>
     Private Sub sd8GUI(ByVal DecType As Short)
-        Dim f As Boolean, p As Boolean
+        Dim showRows As Boolean, showTests As Boolean
         Select Case DecType
             Case 1
-                f = False
-                p = False
+                showRows = False
+                showTests = False
             Case 2
-                f = True
-                p = False
+                showRows = True
+                showTests = False
             Case 3
-                f = True
-                p = True
+                showRows = True
+                showTests = True
             Case 4
-                f = False
-                p = False
+                showRows = False
+                showTests = False
             Case 5
-                f = True
-                p = False
+                showRows = True
+                showTests = False
             Case Else
         End Select
 
@@ -407,12 +407,12 @@ Partial Public Class frmProgTools
             cmdTest1.Text = "Test 1"
         End If
 
-        cmdTest2.Visible = p
-        cmdTest3.Visible = p
-        Check6.Visible = f
-        UpDown6.Visible = f
-        Check7.Visible = f
-        UpDown7.Visible = f
+        cmdTest2.Visible = showTests
+        cmdTest3.Visible = showTests
+        Check6.Visible = showRows
+        UpDown6.Visible = showRows
+        Check7.Visible = showRows
+        UpDown7.Visible = showRows
     End Sub
     Private Sub SetServComb(ByVal n As Short)
         cboServ.Items.Clear()

@@ -387,7 +387,7 @@ Partial Public Class frmProgTools
             End If
             ToolStripStatusLabel1.Text = s & "Vers." & FormatNumber(vers, 2) & " / " & portname & " / " & baudspeed & " Baud"
 
-            GoTo Weiter1503
+            GoTo ProgModeCheck
 
         ElseIf zC = 5 Then
 
@@ -426,11 +426,11 @@ Partial Public Class frmProgTools
             ToolStripStatusLabel1.Text = "RMX/SLX / " & portname & " / " & baudspeed & " Baud"
 
             ' Type 5 skips the address 109 check below.
-            GoTo Weiter1504
+            GoTo PowerCheck
 
         End If
 
-Weiter1503:
+ProgModeCheck:
 
         SerCom.SXreadCMD(sxBus, 109, regValue, zC, serialOK)
 
@@ -447,7 +447,7 @@ Weiter1503:
 
         End If
 
-Weiter1504:
+PowerCheck:
 
         ' SpgCheck sets serialOK; false means the power state could not be read.
         SpgCheck(serialOK)
