@@ -197,6 +197,7 @@ Public Class UseTests
         Ui.Run(Sub()
                    Prog.Connect(1)
                    With Ui.Form
+                       .TabControl1.SelectedIndex = 0
                        .cboType.SelectedIndex = 0
                        .cboServ.SelectedIndex = 3
                        .cmdTest1.PerformClick()
