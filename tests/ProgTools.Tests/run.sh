@@ -14,4 +14,9 @@ xvfb=$!
 trap 'kill $xvfb; rm -f "$ready"; pkill -f "link=/dev/ttyUSB7" || true' EXIT
 read -r n <"$ready"
 export DOTNET_CLI_HOME=$HOME NUGET_PACKAGES=${NUGET_PACKAGES:-$HOME/.nuget/packages}
-DISPLAY=:$n HOME=$(mktemp -d) LD_PRELOAD=$PWD/stubs/ptyshim.so dotnet test tests/ProgTools.Tests --no-build -nologo "$@"
+# Without a sound card, each of the program's beeps leaves a thread spinning in Mono's sound
+# player; a null ALSA device lets the beeps end, so that the CPU stays free for the later tests.
+home=$(mktemp -d)
+echo 'pcm.!default { type null }' >"$home/asound.conf"
+export ALSA_CONFIG_PATH=$home/asound.conf
+DISPLAY=:$n HOME=$home LD_PRELOAD=$PWD/stubs/ptyshim.so dotnet test tests/ProgTools.Tests --no-build -nologo "$@"
