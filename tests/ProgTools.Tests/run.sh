@@ -10,13 +10,13 @@ dotnet build tests/ProgTools.Tests -v q -nologo
 # start that ends without a number is shown and tried again.
 ready=$(mktemp -u)
 mkfifo "$ready"
+trap 'kill $xvfb; rm -f "$ready" "$ready.log"; pkill -f "link=/dev/ttyUSB7" || true' EXIT
 for try in 1 2 3; do
     Xvfb -displayfd 3 -screen 0 1280x1024x24 -nolisten tcp 3>"$ready" >"$ready.log" 2>&1 &
     xvfb=$!
     read -r n <"$ready" && break
     cat "$ready.log" >&2
 done
-trap 'kill $xvfb; rm -f "$ready" "$ready.log"; pkill -f "link=/dev/ttyUSB7" || true' EXIT
 export DOTNET_CLI_HOME=$HOME NUGET_PACKAGES=${NUGET_PACKAGES:-$HOME/.nuget/packages}
 # Without a sound card, each of the program's beeps leaves a thread spinning in Mono's sound
 # player; a null ALSA device lets the beeps end, so that the CPU stays free for the later tests.
